@@ -590,6 +590,9 @@ Public Class frmMain
 
             Dim dobj3 As DataObject
 
+            ' bmpCopy is Nothing until a watermark has been applied. The exception lands in the
+            ' Catch below.
+            If bmpCopy Is Nothing Then Throw New ArgumentNullException("bmpCopy")
             dobj3 = New DataObject
             ' autoConvert True lets other programs request the bitmap in related formats.
             dobj3.SetData(DataFormats.Bitmap, True, bmpCopy)
