@@ -46,8 +46,8 @@ Module Effects
             'Each pixel takes the colour of a random pixel within two pixels of it
             For y As Integer = 0 To bmp.Height - 1
                 For x As Integer = 0 To bmp.Width - 1
-                    Dim nx As Integer = Math.Min(Math.Max(x + rnd.Next(-2, 3), 0), bmp.Width - 1)
-                    Dim ny As Integer = Math.Min(Math.Max(y + rnd.Next(-2, 3), 0), bmp.Height - 1)
+                    Dim nx As Integer = Clamp(x + rnd.Next(-2, 3), bmp.Width - 1)
+                    Dim ny As Integer = Clamp(y + rnd.Next(-2, 3), bmp.Height - 1)
                     bmpNew.SetPixel(x, y, bmp.GetPixel(nx, ny))
                 Next
             Next
@@ -102,12 +102,12 @@ Module Effects
                     Dim r, g, b As Integer
                     r = 0 : g = 0 : b = 0
                     For k As Integer = 0 To 8
-                        Dim c As Color = bmp.GetPixel(Math.Min(Math.Max(x + k Mod 3 - 1, 0), bmp.Width - 1), Math.Min(Math.Max(y + k \ 3 - 1, 0), bmp.Height - 1))
+                        Dim c As Color = bmp.GetPixel(Clamp(x + k Mod 3 - 1, bmp.Width - 1), Clamp(y + k \ 3 - 1, bmp.Height - 1))
                         r += kernel(k) * c.R
                         g += kernel(k) * c.G
                         b += kernel(k) * c.B
                     Next
-                    bmpNew.SetPixel(x, y, Color.FromArgb(bmp.GetPixel(x, y).A, Clamp(r \ divisor + offset), Clamp(g \ divisor + offset), Clamp(b \ divisor + offset)))
+                    bmpNew.SetPixel(x, y, Color.FromArgb(bmp.GetPixel(x, y).A, Clamp(r \ divisor + offset, 255), Clamp(g \ divisor + offset, 255), Clamp(b \ divisor + offset, 255)))
                 Next
             Next
 
@@ -119,8 +119,9 @@ Module Effects
 
     End Sub
 
-    Private Function Clamp(ByVal value As Integer) As Integer
-        Return Math.Min(Math.Max(value, 0), 255)
+    'Keeps a value, or a pixel coordinate, between 0 and max
+    Private Function Clamp(ByVal value As Integer, ByVal max As Integer) As Integer
+        Return Math.Min(Math.Max(value, 0), max)
     End Function
 
     'Keep the old image for undo and show the new one
