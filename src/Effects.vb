@@ -40,7 +40,8 @@ Module Effects
 
         Try
             Dim bmp As Bitmap = CType(frm.picOriginal.Image, Bitmap)
-            Dim bmpNew As New Bitmap(bmp.Width, bmp.Height, bmp.PixelFormat)
+            'A palette picture (GIF) takes no SetPixel, so its result is full colour
+            Dim bmpNew As New Bitmap(bmp.Width, bmp.Height, If((bmp.PixelFormat And Imaging.PixelFormat.Indexed) = 0, bmp.PixelFormat, Imaging.PixelFormat.Format32bppArgb))
             Dim rnd As New Random
 
             'Each pixel takes the colour of a random pixel within two pixels of it
@@ -95,7 +96,8 @@ Module Effects
 
         Try
             Dim bmp As Bitmap = CType(frm.picOriginal.Image, Bitmap)
-            Dim bmpNew As New Bitmap(bmp.Width, bmp.Height, bmp.PixelFormat)
+            'A palette picture (GIF) takes no SetPixel, so its result is full colour
+            Dim bmpNew As New Bitmap(bmp.Width, bmp.Height, If((bmp.PixelFormat And Imaging.PixelFormat.Indexed) = 0, bmp.PixelFormat, Imaging.PixelFormat.Format32bppArgb))
 
             For y As Integer = 0 To bmp.Height - 1
                 For x As Integer = 0 To bmp.Width - 1

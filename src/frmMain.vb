@@ -35,8 +35,8 @@ Public Class frmMain
     Dim X1 As Long
     Dim Y1 As Long
     ''' <summary>
-    ''' Set only by Apply_Watermark and read by Copy_Image. It is the same Bitmap object that picNew
-    ''' shows.
+    ''' Set by Apply_Watermark, cleared by Default_Settings and read by Copy_Image. It is the same
+    ''' Bitmap object that picNew shows.
     ''' </summary>
     Dim bmpCopy As Bitmap
     ''' <summary>
@@ -97,7 +97,8 @@ Public Class frmMain
         Try
 
             'Add a new bitmap variable and set it to be equal to the image on the picture box
-            Dim bmp As Bitmap = CType(Me.picOriginal.Image.Clone, Bitmap)
+            ' A palette picture (GIF) can't take a Graphics, so it is drawn on a full colour copy.
+            Dim bmp As Bitmap = If((Me.picOriginal.Image.PixelFormat And PixelFormat.Indexed) = 0, CType(Me.picOriginal.Image.Clone, Bitmap), New Bitmap(Me.picOriginal.Image))
 
             'Create a new graphic form the bmp
             Dim g As Graphics = Graphics.FromImage(bmp)
@@ -122,6 +123,7 @@ Public Class frmMain
                 'Draw the string 
                 Dim sBrush As New SolidBrush(Color.FromArgb(WAlpha, lblFont.ForeColor))
                 g.DrawString(txtInput.Text, lblFont.Font, sBrush, X, Y)
+                sShadow3.Dispose() : sShadow4.Dispose() : sShadow5.Dispose() : sShadow6.Dispose() : sShadow7.Dispose() : sBrush.Dispose()
             Else
                 ' In 3D mode the text is drawn first and the single shadow pass at +2 goes over
                 ' it. Swapping these two calls changes which layer shows on top.
@@ -130,12 +132,14 @@ Public Class frmMain
                 'Draw the shadow of the string
                 Dim sShadow2 As New SolidBrush(Color.FromArgb(SAlpha, lblFont.BackColor))
                 g.DrawString(txtInput.Text, lblFont.Font, sShadow2, X + 2, Y + 2)
+                sBrush.Dispose() : sShadow2.Dispose()
             End If
 
             'Display the watermark
             picNew.Image = bmp
 
-            'Keep a copy for the clipboard
+            'Keep a copy for the clipboard, releasing the last one
+            If Not bmpCopy Is Nothing Then bmpCopy.Dispose()
             bmpCopy = bmp
 
             ' for disposing off the Graphics object   
@@ -160,18 +164,20 @@ Public Class frmMain
 
             'Show the save file dialog
             If registerSaveFileDialog.ShowDialog = DialogResult.OK Then
-                ' The format comes from the file name's ending, compared case-sensitively. A name
-                ' matching none of the four endings writes no file and shows no message.
-                If registerSaveFileDialog.FileName.EndsWith("bmp") Then
+                ' The format comes from the file name's ending, in any case. A name matching none of
+                ' the four endings writes no file and shows a message.
+                If registerSaveFileDialog.FileName.EndsWith("bmp", StringComparison.OrdinalIgnoreCase) Then
                     ' picNew.Image is Nothing until a watermark has been applied. The resulting
                     ' exception lands in the Catch below.
                     picNew.Image.Save(registerSaveFileDialog.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
-                ElseIf registerSaveFileDialog.FileName.EndsWith("tiff") Then
+                ElseIf registerSaveFileDialog.FileName.EndsWith("tiff", StringComparison.OrdinalIgnoreCase) Then
                     picNew.Image.Save(registerSaveFileDialog.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
-                ElseIf registerSaveFileDialog.FileName.EndsWith("jpg") Then
+                ElseIf registerSaveFileDialog.FileName.EndsWith("jpg", StringComparison.OrdinalIgnoreCase) Then
                     picNew.Image.Save(registerSaveFileDialog.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
-                ElseIf registerSaveFileDialog.FileName.EndsWith("png") Then
+                ElseIf registerSaveFileDialog.FileName.EndsWith("png", StringComparison.OrdinalIgnoreCase) Then
                     picNew.Image.Save(registerSaveFileDialog.FileName, System.Drawing.Imaging.ImageFormat.Png)
+                Else
+                    MessageBox.Show("There was a problem with this task. Please save the image as a JPG, BMP, TIFF or PNG file.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
 
@@ -194,11 +200,13 @@ Public Class frmMain
 
             registerOPenFileDialog.Filter = "(*.*) All files|*.*|JPG - Jpeg Image|*.jpg|GIF - Gif Image|*.gif|BMP - Bitmap Image|*.bmp|TIFF - Tiff Image|*.tiff|PNG - Portable Network graphic|*.png"
             If registerOPenFileDialog.ShowDialog = DialogResult.OK Then
-                ' Image.FromFile keeps the file open until the image is disposed. A file that
-                ' loads as a Metafile rather than a Bitmap fails the CType and falls to the outer
-                ' Catch.
+                ' Image.FromFile keeps the file open until the image is disposed, so the previous
+                ' picture is disposed once the new one shows. A file that loads as a Metafile
+                ' rather than a Bitmap fails the CType and falls to the outer Catch.
                 Dim bitNewImage As Bitmap = CType(Image.FromFile(registerOPenFileDialog.FileName), Bitmap)
+                Dim imgOld As Image = Me.picOriginal.Image
                 Me.picOriginal.Image = bitNewImage
+                imgOld.Dispose()
 
             End If
 
@@ -459,10 +467,9 @@ Public Class frmMain
     Private Sub picNew_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picNew.MouseUp
 
         Try
-            ' blnMoving stays True after release. The drag stops on the next MouseMove with no
-            ' button pressed, or on MouseLeave.
+            ' Releasing the button ends the drag.
             Me.picNew.Cursor = Cursors.Hand
-            blnMoving = True
+            blnMoving = False
         Catch
             MessageBox.Show("There was a problem with this task.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -524,7 +531,7 @@ Public Class frmMain
 
         Try
             Me.picOriginal.Cursor = Cursors.Hand
-            blnMoving = True
+            blnMoving = False
         Catch
             MessageBox.Show("There was a problem with this task.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -595,12 +602,15 @@ Public Class frmMain
             If bmpCopy Is Nothing Then Throw New ArgumentNullException("bmpCopy")
             dobj3 = New DataObject
             ' autoConvert True lets other programs request the bitmap in related formats.
-            dobj3.SetData(DataFormats.Bitmap, True, bmpCopy)
+            ' The clipboard gets its own copy, as the next redraw disposes bmpCopy.
+            dobj3.SetData(DataFormats.Bitmap, True, bmpCopy.Clone)
             ' copy True leaves the data on the clipboard after this program exits.
             Clipboard.SetDataObject(dobj3, True)
 
             If tmrOne.Enabled = True Then
+                ' A copy while the message shows starts its two seconds again.
                 tmrOne.Enabled = False
+                tmrOne.Enabled = True
             Else
                 ' tmrOne ticks after 2000 ms and its handler clears the message, so the message
                 ' shows for two seconds.
@@ -714,8 +724,9 @@ Public Class frmMain
             With picNew
                 .Left = 0
                 .Top = 0
-                ' The previous watermarked result is dropped from view.
+                ' The previous watermarked result is dropped from view and from Copy_Image.
                 .Image = Nothing
+                bmpCopy = Nothing
             End With
 
             'Default Font settings

@@ -94,13 +94,16 @@ Public Class EffectsTests
     End Sub
 
     <Fact>
-    Public Sub Effect_OnAnIndexedPicture_ShowsTheMessageAndKeepsThePicture()
+    Public Sub SmoothAndDiffuse_OnAPalettePicture_GiveAFullColourResult()
         Using frm As frmMain = Start()
-            Dim indexed As New Bitmap(4, 4, PixelFormat.Format8bppIndexed)
-            frm.picOriginal.Image = indexed
-            Assert.Equal("There was a problem with this task.", Message(Sub() frm.mnuSmooth.PerformClick()))
-            Assert.Same(indexed, frm.picOriginal.Image)
-            Assert.False(frm.mnuUndo.Enabled)
+            For Each effect As MenuItem In {frm.mnuSmooth, frm.mnuDiffuse}
+                Dim indexed As New Bitmap(4, 4, PixelFormat.Format8bppIndexed)
+                frm.picOriginal.Image = indexed
+                Assert.Null(Message(Sub() effect.PerformClick()))
+                Assert.Equal(PixelFormat.Format32bppArgb, frm.picOriginal.Image.PixelFormat)
+                Assert.Equal(indexed.GetPixel(1, 1).ToArgb(), Pixel(frm, 1, 1).ToArgb())
+                Assert.True(frm.mnuUndo.Enabled)
+            Next
         End Using
     End Sub
 

@@ -53,6 +53,19 @@ Public Class MainWindowTests
             frm.picNew.Image = Nothing
             Click(frm, frm.tbrApplyWatermark)
             Assert.True(Changed(drawn, frm.picNew.Image).IsEmpty)
+
+            'A GIF loads as a palette picture, which takes the text on a full colour copy
+            Dim gif As String = IO.Path.Combine(folder, "orange.gif")
+            Using bmp As New Bitmap(60, 40)
+                Graphics.FromImage(bmp).Clear(Color.Orange)
+                bmp.Save(gif, Imaging.ImageFormat.Gif)
+            End Using
+            Using ChooseFile(gif, "Open")
+                frm.mnuFileLoadImage.PerformClick()
+            End Using
+            Assert.Equal("Color Depth: 8 bpp", frm.StatusBar1.Panels(2).Text)
+            Assert.Null(Message(Sub() frm.mnuWatermarkApplyWatermark.PerformClick()))
+            Assert.False(Changed(frm.picOriginal.Image, frm.picNew.Image).IsEmpty)
         End Using
     End Sub
 
@@ -165,7 +178,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub SaveImage_WritesEachFormat_OrTheMessageWhenNothingIsDrawn()
+    Public Sub SaveImage_WritesEachFormatInAnyCase_OrTheMessageForNothingDrawnOrAnotherFormat()
         Using frm As frmMain = Start()
             Dim none As String = IO.Path.Combine(folder, "none.png")
             Using ChooseFile(none, "Save")
@@ -176,7 +189,7 @@ Public Class MainWindowTests
             frm.mnuWatermarkApplyWatermark.PerformClick()
             Dim formats As New Dictionary(Of String, Imaging.ImageFormat) From {
                 {"jpg", Imaging.ImageFormat.Jpeg}, {"bmp", Imaging.ImageFormat.Bmp},
-                {"tiff", Imaging.ImageFormat.Tiff}, {"png", Imaging.ImageFormat.Png}}
+                {"tiff", Imaging.ImageFormat.Tiff}, {"png", Imaging.ImageFormat.Png}, {"PNG", Imaging.ImageFormat.Png}}
             For Each format As KeyValuePair(Of String, Imaging.ImageFormat) In formats
                 Dim path As String = IO.Path.Combine(folder, "saved." & format.Key)
                 Using ChooseFile(path, "Save")
@@ -187,6 +200,12 @@ Public Class MainWindowTests
                     Assert.Equal(frm.picNew.Image.Size, saved.Size)
                 End Using
             Next
+
+            Dim gif As String = IO.Path.Combine(folder, "saved.gif")
+            Using ChooseFile(gif, "Save")
+                Assert.Equal("There was a problem with this task. Please save the image as a JPG, BMP, TIFF or PNG file.", Message(Sub() Click(frm, frm.tbrSave)))
+            End Using
+            Assert.False(IO.File.Exists(gif))
         End Using
     End Sub
 
@@ -239,9 +258,14 @@ Public Class MainWindowTests
                 Raise(pic, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 14, 13, 0))
                 Assert.Equal(New Point(4, 3), pic.Location)
 
-                'A move with no button pressed still moves, then ends the drag
-                Raise(pic, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+                'Released outside the box, a move with no button pressed still moves, then ends the drag
                 Raise(pic, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 12, 10, 0))
+                Raise(pic, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 30, 30, 0))
+                Assert.Equal(New Point(6, 3), pic.Location)
+
+                'Released inside it, the drag ends at once
+                Raise(pic, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+                Raise(pic, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
                 Raise(pic, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 30, 30, 0))
                 Assert.Equal(New Point(6, 3), pic.Location)
 
