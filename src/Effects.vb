@@ -40,8 +40,7 @@ Module Effects
 
         Try
             Dim bmp As Bitmap = CType(frm.picOriginal.Image, Bitmap)
-            'A palette picture (GIF) takes no SetPixel, so its result is full colour
-            Dim bmpNew As New Bitmap(bmp.Width, bmp.Height, If((bmp.PixelFormat And Imaging.PixelFormat.Indexed) = 0, bmp.PixelFormat, Imaging.PixelFormat.Format32bppArgb))
+            Dim bmpNew As Bitmap = Blank_Result(bmp)
             Dim rnd As New Random
 
             'Each pixel takes the colour of a random pixel within two pixels of it
@@ -96,8 +95,7 @@ Module Effects
 
         Try
             Dim bmp As Bitmap = CType(frm.picOriginal.Image, Bitmap)
-            'A palette picture (GIF) takes no SetPixel, so its result is full colour
-            Dim bmpNew As New Bitmap(bmp.Width, bmp.Height, If((bmp.PixelFormat And Imaging.PixelFormat.Indexed) = 0, bmp.PixelFormat, Imaging.PixelFormat.Format32bppArgb))
+            Dim bmpNew As Bitmap = Blank_Result(bmp)
 
             For y As Integer = 0 To bmp.Height - 1
                 For x As Integer = 0 To bmp.Width - 1
@@ -124,6 +122,12 @@ Module Effects
     'Keeps a value, or a pixel coordinate, between 0 and max
     Private Function Clamp(ByVal value As Integer, ByVal max As Integer) As Integer
         Return Math.Min(Math.Max(value, 0), max)
+    End Function
+
+    'A blank picture the size of bmp in its format. A palette picture (GIF) takes no SetPixel,
+    'so its result is full colour
+    Private Function Blank_Result(ByVal bmp As Bitmap) As Bitmap
+        Return New Bitmap(bmp.Width, bmp.Height, If((bmp.PixelFormat And Imaging.PixelFormat.Indexed) = 0, bmp.PixelFormat, Imaging.PixelFormat.Format32bppArgb))
     End Function
 
     'Keep the old image for undo and show the new one

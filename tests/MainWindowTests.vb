@@ -55,14 +55,7 @@ Public Class MainWindowTests
             Assert.True(Changed(drawn, frm.picNew.Image).IsEmpty)
 
             'A GIF loads as a palette picture, which takes the text on a full colour copy
-            Dim gif As String = IO.Path.Combine(folder, "orange.gif")
-            Using bmp As New Bitmap(60, 40)
-                Graphics.FromImage(bmp).Clear(Color.Orange)
-                bmp.Save(gif, Imaging.ImageFormat.Gif)
-            End Using
-            Using ChooseFile(gif, "Open")
-                frm.mnuFileLoadImage.PerformClick()
-            End Using
+            LoadPicture(frm, "orange.gif", Color.Orange, Imaging.ImageFormat.Gif)
             Assert.Equal("Color Depth: 8 bpp", frm.StatusBar1.Panels(2).Text)
             Assert.Null(Message(Sub() frm.mnuWatermarkApplyWatermark.PerformClick()))
             Assert.False(Changed(frm.picOriginal.Image, frm.picNew.Image).IsEmpty)
@@ -157,14 +150,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub LoadImage_ShowsThePictureAndItsValues_OrTheMessageForAFileThatIsNoImage()
         Using frm As frmMain = Start()
-            Dim path As String = IO.Path.Combine(folder, "red.png")
-            Using bmp As New Bitmap(50, 40)
-                Graphics.FromImage(bmp).Clear(Color.Red)
-                bmp.Save(path, Imaging.ImageFormat.Png)
-            End Using
-            Using ChooseFile(path, "Open")
-                frm.mnuFileLoadImage.PerformClick()
-            End Using
+            LoadPicture(frm, "red.png", Color.Red, Imaging.ImageFormat.Png)
             Assert.Equal(Color.Red.ToArgb(), CType(frm.picOriginal.Image, Bitmap).GetPixel(49, 39).ToArgb())
             Assert.Equal({"Size: 50 x 40", "Color Depth: 32 bpp"}, {frm.StatusBar1.Panels(1).Text, frm.StatusBar1.Panels(2).Text})
 
@@ -299,6 +285,18 @@ Public Class MainWindowTests
         Dim frm As frmMain = Start()
         frm.mnuFileExit.PerformClick()
         Assert.True(frm.IsDisposed)
+    End Sub
+
+    'Saves a 50 x 40 picture of one colour in the folder and opens it with File > Load Image
+    Private Sub LoadPicture(ByVal frm As frmMain, ByVal name As String, ByVal colour As Color, ByVal format As Imaging.ImageFormat)
+        Dim path As String = IO.Path.Combine(folder, name)
+        Using bmp As New Bitmap(50, 40)
+            Graphics.FromImage(bmp).Clear(colour)
+            bmp.Save(path, format)
+        End Using
+        Using ChooseFile(path, "Open")
+            frm.mnuFileLoadImage.PerformClick()
+        End Using
     End Sub
 
     'Answers the next colour dialog with the colour's red, green and blue
