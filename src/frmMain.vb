@@ -155,27 +155,27 @@ Public Class frmMain
 
         Try
             'Create the save file dialog 
-            Dim registerSaveFileDialog As New SaveFileDialog
+            Dim dlgSave As New SaveFileDialog
 
             'Sets the title of the dialog form
-            registerSaveFileDialog.Title = "Type in the filename and select the format you want to save the image as."
+            dlgSave.Title = "Type in the filename and select the format you want to save the image as."
 
-            registerSaveFileDialog.Filter = "JPG - Jpeg Image|*.jpg|BMP - Bitmap Image|*.bmp|TIFF - Tiff Image|*.tiff|PNG - Portable Network graphic|*.png"
+            dlgSave.Filter = "JPG - Jpeg Image|*.jpg|BMP - Bitmap Image|*.bmp|TIFF - Tiff Image|*.tiff|PNG - Portable Network graphic|*.png"
 
             'Show the save file dialog
-            If registerSaveFileDialog.ShowDialog = DialogResult.OK Then
+            If dlgSave.ShowDialog = DialogResult.OK Then
                 ' The format comes from the file name's ending, in any case. A name matching none of
                 ' the four endings writes no file and shows a message.
-                If registerSaveFileDialog.FileName.EndsWith("bmp", StringComparison.OrdinalIgnoreCase) Then
+                If dlgSave.FileName.EndsWith("bmp", StringComparison.OrdinalIgnoreCase) Then
                     ' picNew.Image is Nothing until a watermark has been applied. The resulting
                     ' exception lands in the Catch below.
-                    picNew.Image.Save(registerSaveFileDialog.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
-                ElseIf registerSaveFileDialog.FileName.EndsWith("tiff", StringComparison.OrdinalIgnoreCase) Then
-                    picNew.Image.Save(registerSaveFileDialog.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
-                ElseIf registerSaveFileDialog.FileName.EndsWith("jpg", StringComparison.OrdinalIgnoreCase) Then
-                    picNew.Image.Save(registerSaveFileDialog.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
-                ElseIf registerSaveFileDialog.FileName.EndsWith("png", StringComparison.OrdinalIgnoreCase) Then
-                    picNew.Image.Save(registerSaveFileDialog.FileName, System.Drawing.Imaging.ImageFormat.Png)
+                    picNew.Image.Save(dlgSave.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+                ElseIf dlgSave.FileName.EndsWith("tiff", StringComparison.OrdinalIgnoreCase) Then
+                    picNew.Image.Save(dlgSave.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
+                ElseIf dlgSave.FileName.EndsWith("jpg", StringComparison.OrdinalIgnoreCase) Then
+                    picNew.Image.Save(dlgSave.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                ElseIf dlgSave.FileName.EndsWith("png", StringComparison.OrdinalIgnoreCase) Then
+                    picNew.Image.Save(dlgSave.FileName, System.Drawing.Imaging.ImageFormat.Png)
                 Else
                     MessageBox.Show("There was a problem with this task. Please save the image as a JPG, BMP, TIFF or PNG file.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
@@ -193,17 +193,17 @@ Public Class frmMain
 
         Try
             'Load the New Image
-            Dim registerOPenFileDialog As New OpenFileDialog
+            Dim dlgOpen As New OpenFileDialog
 
             'Sets the title of the dialog form
-            registerOPenFileDialog.Title = "Open BMP file"
+            dlgOpen.Title = "Open BMP file"
 
-            registerOPenFileDialog.Filter = "(*.*) All files|*.*|JPG - Jpeg Image|*.jpg|GIF - Gif Image|*.gif|BMP - Bitmap Image|*.bmp|TIFF - Tiff Image|*.tiff|PNG - Portable Network graphic|*.png"
-            If registerOPenFileDialog.ShowDialog = DialogResult.OK Then
+            dlgOpen.Filter = "(*.*) All files|*.*|JPG - Jpeg Image|*.jpg|GIF - Gif Image|*.gif|BMP - Bitmap Image|*.bmp|TIFF - Tiff Image|*.tiff|PNG - Portable Network graphic|*.png"
+            If dlgOpen.ShowDialog = DialogResult.OK Then
                 ' Image.FromFile keeps the file open until the image is disposed, so the previous
                 ' picture is disposed once the new one shows. A file that loads as a Metafile
                 ' rather than a Bitmap fails the CType and falls to the outer Catch.
-                Dim bitNewImage As Bitmap = CType(Image.FromFile(registerOPenFileDialog.FileName), Bitmap)
+                Dim bitNewImage As Bitmap = CType(Image.FromFile(dlgOpen.FileName), Bitmap)
                 Dim imgOld As Image = Me.picOriginal.Image
                 Me.picOriginal.Image = bitNewImage
                 imgOld.Dispose()
@@ -595,17 +595,17 @@ Public Class frmMain
 
         Try
 
-            Dim dobj3 As DataObject
+            Dim dobj As DataObject
 
             ' bmpCopy is Nothing until a watermark has been applied. The exception lands in the
             ' Catch below.
             If bmpCopy Is Nothing Then Throw New ArgumentNullException("bmpCopy")
-            dobj3 = New DataObject
+            dobj = New DataObject
             ' autoConvert True lets other programs request the bitmap in related formats.
             ' The clipboard gets its own copy, as the next redraw disposes bmpCopy.
-            dobj3.SetData(DataFormats.Bitmap, True, bmpCopy.Clone)
+            dobj.SetData(DataFormats.Bitmap, True, bmpCopy.Clone)
             ' copy True leaves the data on the clipboard after this program exits.
-            Clipboard.SetDataObject(dobj3, True)
+            Clipboard.SetDataObject(dobj, True)
 
             If tmrOne.Enabled = True Then
                 ' A copy while the message shows starts its two seconds again.
