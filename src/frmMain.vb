@@ -793,7 +793,7 @@ Public Class frmMain
         Effects.Undo(Me)
     End Sub
 
-    Private Sub mnuAbout_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
+    Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
         frmAbout.ShowDialog()
     End Sub
 
