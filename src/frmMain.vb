@@ -69,14 +69,13 @@ Public Class frmMain
         bitNewImage = New Bitmap(stmImage)
         Me.picOriginal.Image = bitNewImage
 
-        ' Panel 0 holds the fixed caption. Panels 1 to 3 take the values.
         Try
             'Display the original image values
-            StatusBar1.Panels(1).Text = "Size: " & picOriginal.Image.Width & " x " & picOriginal.Image.Height
+            pnlSize.Text = "Size: " & picOriginal.Image.Width & " x " & picOriginal.Image.Height
             ' Bits per pixel of the format, e.g. 24 for Format24bppRgb.
-            StatusBar1.Panels(2).Text = "Color Depth: " & Image.GetPixelFormatSize(Me.picOriginal.Image.PixelFormat) & " bpp"
+            pnlColorDepth.Text = "Color Depth: " & Image.GetPixelFormatSize(Me.picOriginal.Image.PixelFormat) & " bpp"
             ' CInt rounds the DPI to a whole number, e.g. 96.012 shows as 96.
-            StatusBar1.Panels(3).Text = "Image Resolution: " & CInt(picOriginal.Image.HorizontalResolution) & " x " & CInt(picOriginal.Image.VerticalResolution)
+            pnlImageRes.Text = "Image Resolution: " & CInt(picOriginal.Image.HorizontalResolution) & " x " & CInt(picOriginal.Image.VerticalResolution)
         Catch
             MessageBox.Show("There was a problem with this task.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -221,9 +220,9 @@ Public Class frmMain
 
             Try
                 'Display the original image values
-                StatusBar1.Panels(1).Text = "Size: " & picOriginal.Image.Width & " x " & picOriginal.Image.Height
-                StatusBar1.Panels(2).Text = "Color Depth: " & Image.GetPixelFormatSize(Me.picOriginal.Image.PixelFormat) & " bpp"
-                StatusBar1.Panels(3).Text = "Image Resolution: " & CInt(picOriginal.Image.HorizontalResolution) & " x " & CInt(picOriginal.Image.VerticalResolution)
+                pnlSize.Text = "Size: " & picOriginal.Image.Width & " x " & picOriginal.Image.Height
+                pnlColorDepth.Text = "Color Depth: " & Image.GetPixelFormatSize(Me.picOriginal.Image.PixelFormat) & " bpp"
+                pnlImageRes.Text = "Image Resolution: " & CInt(picOriginal.Image.HorizontalResolution) & " x " & CInt(picOriginal.Image.VerticalResolution)
             Catch
                 MessageBox.Show("There was a problem with this task.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
@@ -688,9 +687,9 @@ Public Class frmMain
 
             Try
                 'Display the original image values
-                StatusBar1.Panels(1).Text = "Size: " & picOriginal.Image.Width & " x " & picOriginal.Image.Height
-                StatusBar1.Panels(2).Text = "Color Depth: " & Image.GetPixelFormatSize(Me.picOriginal.Image.PixelFormat) & " bpp"
-                StatusBar1.Panels(3).Text = "Image Resolution: " & CInt(picOriginal.Image.HorizontalResolution) & " x " & CInt(picOriginal.Image.VerticalResolution)
+                pnlSize.Text = "Size: " & picOriginal.Image.Width & " x " & picOriginal.Image.Height
+                pnlColorDepth.Text = "Color Depth: " & Image.GetPixelFormatSize(Me.picOriginal.Image.PixelFormat) & " bpp"
+                pnlImageRes.Text = "Image Resolution: " & CInt(picOriginal.Image.HorizontalResolution) & " x " & CInt(picOriginal.Image.VerticalResolution)
             Catch
                 MessageBox.Show("There was a problem with this task.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally

@@ -21,9 +21,9 @@ Public Class MainWindowTests
             Dim pic As Image = frm.picOriginal.Image
             Assert.Equal(New Size(320, 240), pic.Size)
             Assert.Equal(Color.FromArgb(70, 110, 160).ToArgb(), CType(pic, Bitmap).GetPixel(5, 5).ToArgb())
-            Assert.Equal("Size: 320 x 240", frm.StatusBar1.Panels(1).Text)
-            Assert.Equal("Color Depth: 24 bpp", frm.StatusBar1.Panels(2).Text)
-            Assert.Equal("Image Resolution: " & CInt(pic.HorizontalResolution) & " x " & CInt(pic.VerticalResolution), frm.StatusBar1.Panels(3).Text)
+            Assert.Equal("Size: 320 x 240", frm.pnlSize.Text)
+            Assert.Equal("Color Depth: 24 bpp", frm.pnlColorDepth.Text)
+            Assert.Equal("Image Resolution: " & CInt(pic.HorizontalResolution) & " x " & CInt(pic.VerticalResolution), frm.pnlImageRes.Text)
             Assert.Equal({"0", "0", "55", "55"}, {frm.lblXLocation.Text, frm.lblYLocation.Text, frm.lblWatermarkAlphaValue.Text, frm.lblShadowAlphaValue.Text})
             Assert.True(frm.rad3D.Checked)
             Assert.Equal({Color.White, Color.Black}, {frm.lblFont.ForeColor, frm.lblFont.BackColor})
@@ -56,7 +56,7 @@ Public Class MainWindowTests
 
             'A GIF loads as a palette picture, which takes the text on a full colour copy
             LoadPicture(frm, "orange.gif", Color.Orange, Imaging.ImageFormat.Gif)
-            Assert.Equal("Color Depth: 8 bpp", frm.StatusBar1.Panels(2).Text)
+            Assert.Equal("Color Depth: 8 bpp", frm.pnlColorDepth.Text)
             Assert.Null(Message(Sub() frm.mnuWatermarkApplyWatermark.PerformClick()))
             Assert.False(Changed(frm.picOriginal.Image, frm.picNew.Image).IsEmpty)
         End Using
@@ -152,7 +152,7 @@ Public Class MainWindowTests
         Using frm As frmMain = Start()
             LoadPicture(frm, "red.png", Color.Red, Imaging.ImageFormat.Png)
             Assert.Equal(Color.Red.ToArgb(), CType(frm.picOriginal.Image, Bitmap).GetPixel(49, 39).ToArgb())
-            Assert.Equal({"Size: 50 x 40", "Color Depth: 32 bpp"}, {frm.StatusBar1.Panels(1).Text, frm.StatusBar1.Panels(2).Text})
+            Assert.Equal({"Size: 50 x 40", "Color Depth: 32 bpp"}, {frm.pnlSize.Text, frm.pnlColorDepth.Text})
 
             Dim text As String = IO.Path.Combine(folder, "notes.txt")
             IO.File.WriteAllText(text, "not a picture")
@@ -225,7 +225,7 @@ Public Class MainWindowTests
 
                 reset()
                 Assert.Equal(New Size(320, 240), frm.picOriginal.Image.Size)
-                Assert.Equal("Size: 320 x 240", frm.StatusBar1.Panels(1).Text)
+                Assert.Equal("Size: 320 x 240", frm.pnlSize.Text)
                 Assert.Equal(Point.Empty, frm.picOriginal.Location)
                 Assert.Equal({0, 0, 55, 55}, {frm.HSXValue.Value, frm.HSYValue.Value, frm.HSWatermarkAlpha.Value, frm.HSShadowAlpha.Value})
                 Assert.Equal({"0", "0", "55", "55"}, {frm.lblXLocation.Text, frm.lblYLocation.Text, frm.lblWatermarkAlphaValue.Text, frm.lblShadowAlphaValue.Text})
