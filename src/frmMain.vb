@@ -723,8 +723,9 @@ Public Class frmMain
             With picNew
                 .Left = 0
                 .Top = 0
-                ' The previous watermarked result is dropped from view and from Copy_Image.
+                ' The previous watermarked result is released and dropped from view and from Copy_Image.
                 .Image = Nothing
+                If Not bmpCopy Is Nothing Then bmpCopy.Dispose()
                 bmpCopy = Nothing
             End With
 
